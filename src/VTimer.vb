@@ -1,5 +1,5 @@
 ''' <summary>
-''' Stopwatch built on the winmm timeGetTime counter, which counts milliseconds from system start;
+''' Stopwatch built on the timeGetTime counter, which counts milliseconds from system start;
 ''' every duration is a difference of two readings.
 ''' </summary>
 Public Class VTimer
@@ -7,7 +7,10 @@ Public Class VTimer
     Protected i_ApiTimer As Integer = 0  'API timer value
     Protected i_StartTime As Integer = 0 'Api timer start value
     Protected i_InterApiTimer As Integer = 0 'Intermediate api timer value
-    Private Declare Function timeGetTime Lib "winmm.dll" () As Integer
+    'Milliseconds since the system started, as winmm's timeGetTime gives them on Windows
+    Private Function timeGetTime() As Integer
+        Return Environment.TickCount
+    End Function
     Public MidnightAdd As Integer = 0
     Private ChckMidnight As Boolean = False
     Public ReadOnly Property TimeCount() As Integer

@@ -30,11 +30,10 @@ Partial Public Class frmChrono
     Dim Ch1Left As Integer
     Dim Ch1Top As Integer
     ''' <summary>
-    ''' These initializers run right after MyBase.New and before InitializeComponent, so
-    ''' Me.MinimumSize here is still the Form default, not the designer's 444 x 323.
+    ''' With no saved size the window opens at the designer's MinimumSize, 444 x 323.
     ''' </summary>
-    Dim Ch1W As Integer = GetSetting("DNchrono", "Options", "Ch1W", Me.MinimumSize.Width)
-    Dim Ch1H As Integer = GetSetting("DNchrono", "Options", "Ch1H", Me.MinimumSize.Height)
+    Dim Ch1W As Integer = GetSetting("DNchrono", "Options", "Ch1W", 444)
+    Dim Ch1H As Integer = GetSetting("DNchrono", "Options", "Ch1H", 323)
     ''' <summary>
     ''' Untyped. It holds the registry string or 0 and is converted when assigned to WindowState in
     ''' InitMain. Values are FormWindowState numbers (0 normal, 1 minimized, 2 maximized), as
@@ -355,6 +354,7 @@ L1:
         End If
         'finished
         mdMain.ChEconoModeChanged = False
+        mdMain.SettingsActive = False
     End Sub
 
     'LED colors change

@@ -232,16 +232,16 @@ Module mdMain
 
 #Region "Help menu"
     ''' <summary>
-    ''' The shell opens the URI with the user's default handler.
+    ''' xdg-open opens the URI with the user's default handler.
     ''' </summary>
     Function EnvoiMail()
-        Process.Start("mailto:contact@vendor.example")
+        Process.Start("xdg-open", "mailto:contact@vendor.example")
     End Function
     Function OuvrirHomepage()
-        Process.Start("http://www.vendor.example/")
+        Process.Start("xdg-open", "http://www.vendor.example/")
     End Function
     Function OuvrirDonate()
-        Process.Start("http://donate.vendor.example/")
+        Process.Start("xdg-open", "http://donate.vendor.example/")
     End Function
 
 

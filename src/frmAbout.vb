@@ -1,0 +1,19 @@
+Public Class frmAbout
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+    End Sub
+
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Label1.Text = mdMain.ChName & " " & mdMain.ChEdition & " - v" & mdMain.ChVersion & Chr(13) & Chr(10) & "Full version: " & Application.ProductVersion & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Author: QUANEDEX Soft ® - Belgium 2004" & Chr(13) & Chr(10) & "Homepage: http://www.tk.example/" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "This program is freeware"
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+
+End Class
