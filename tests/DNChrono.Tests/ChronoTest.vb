@@ -66,7 +66,16 @@ Public MustInherit Class ChronoTest
                                     If Dialog Is Nothing OrElse Seen.Contains(Dialog) OrElse Not Dialog.Visible OrElse TypeOf Dialog Is frmChrono Then Return
                                     Seen.Add(Dialog)
                                     If Pending.Count = 1 Then Ticker.Stop()
-                                    Pending.Dequeue()(Dialog)
+                                    ' Posted, so that a dialog the answer opens finds this timer free; an
+                                    ' answer that fails closes its dialog, and the test's asserts tell.
+                                    Dim Act As Action(Of Form) = Pending.Dequeue()
+                                    Dialog.BeginInvoke(Sub()
+                                                           Try
+                                                               Act(Dialog)
+                                                           Catch
+                                                               Dialog.Close()
+                                                           End Try
+                                                       End Sub)
                                 End Sub
         Answering.Add(Ticker)
         Ticker.Start()
