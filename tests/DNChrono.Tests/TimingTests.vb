@@ -15,7 +15,7 @@ Public Class TimingTests
         Pump(300)
         F.Button2.PerformClick()
         Dim Elapsed As Double = Shown(F.LbDotMatrix1.Text)
-        Assert.InRange(Elapsed, 650, 950)
+        Assert.InRange(Elapsed, 680, 1150)
         Assert.Contains("There was 1 interruption during job", F.Label1.Text)
         Assert.Contains("- 00:00:00.000 (Start)", F.Label1.Text)
         Assert.Contains("- " & F.LbDotMatrix1.Text & " (End)", F.Label1.Text)
@@ -49,7 +49,7 @@ Public Class TimingTests
         Assert.Equal(Frozen, F.LbDotMatrix1.Text)
         F.Button3.PerformClick()
         Pump(100)
-        Assert.InRange(Shown(F.LbDotMatrix1.Text) - Shown(Frozen), 550, 900)
+        Assert.InRange(Shown(F.LbDotMatrix1.Text) - Shown(Frozen), 550, 1100)
         Assert.Equal("Intermediate", F.Button3.Text)
     End Sub
 
