@@ -139,26 +139,25 @@ Public Class lbDotMatrix
         Dim Lit As Boolean
         Dim W As Integer = Math.Max(1, i_DotWidth - i_DotSpace)
         Dim H As Integer = Math.Max(1, i_DotHeight - i_DotSpace)
+        'Dot and shadow brushes, unlit (0) and lit (1), made once a paint
+        Dim Dots() As SolidBrush = {New SolidBrush(i_OffColor), New SolidBrush(i_OnColor)}
+        Dim DotShadows() As SolidBrush = {New SolidBrush(i_OffColorShadow), New SolidBrush(i_OnColorShadow)}
         For N = 0 To Len(TxtUp) - 1
             ' A character outside the font, space included, draws as unlit dots.
             Glyph = FontChars.IndexOf(TxtUp.Chars(N))
             For Col = 0 To 5
                 For Row = 0 To 4
                     Lit = Glyph >= 0 AndAlso Col < 5 AndAlso FontRows(Row).Chars(Glyph * 5 + Col) = "#"c
-                    DrawDot(e.Graphics, (N * 6 + Col) * i_DotWidth, Row * i_DotHeight, W, H, Lit)
+                    ' The shadow lies one pixel right and down, under the dot.
+                    e.Graphics.FillRectangle(DotShadows(IIf(Lit, 1, 0)), (N * 6 + Col) * i_DotWidth + 1, Row * i_DotHeight + 1, W, H)
+                    e.Graphics.FillRectangle(Dots(IIf(Lit, 1, 0)), (N * 6 + Col) * i_DotWidth, Row * i_DotHeight, W, H)
                 Next Row
             Next Col
         Next N
+        For N = 0 To 1
+            Dots(N).Dispose()
+            DotShadows(N).Dispose()
+        Next N
         MyBase.OnPaint(e)
-    End Sub
-
-    'The shadow lies one pixel right and down, under the dot
-    Private Sub DrawDot(ByVal g As Graphics, ByVal X As Integer, ByVal Y As Integer, ByVal W As Integer, ByVal H As Integer, ByVal Lit As Boolean)
-        Using Shadow As New SolidBrush(IIf(Lit, i_OnColorShadow, i_OffColorShadow))
-            g.FillRectangle(Shadow, X + 1, Y + 1, W, H)
-        End Using
-        Using Dot As New SolidBrush(IIf(Lit, i_OnColor, i_OffColor))
-            g.FillRectangle(Dot, X, Y, W, H)
-        End Using
     End Sub
 End Class
