@@ -219,11 +219,19 @@ Public Class frmManag
         ' Print errors, such as having no printer, end the handler without a message.
         On Error GoTo Jump1
         Me.TextBox1.Focus()
+        ' Mono's PrintPreviewControl leaves its preview controller on a document it has drawn, so
+        ' Print would draw into the preview again; a standard controller sends it to the printer.
+        Me.PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
         Me.PrintDocument1.Print()
 Jump1:
     End Sub
 
     Private Sub frmManag_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono takes the menu bar out of the ClientSize the designer set before Menu, leaving the
+        ' bottom row of buttons below the edge; set again here, it grows the window instead.
+        Me.SuspendLayout()
+        Me.ClientSize = New Size(570, 323)
+        Me.ResumeLayout(False)
         Me.Panel1.Left = 10
         Me.Panel1.Top = 26
         Me.Panel1.Width = Me.CheckedListBox1.Width - 4
@@ -281,8 +289,11 @@ Jump1:
         Me.Show()
         Me.PrintPreviewControl1.Update()
         If PreviewWasVisible Then
-            ' Assigning the document again makes the preview redraw with the new margins.
+            ' Assigning the document again does not make Mono's preview drop the page it drew;
+            ' invalidating the preview makes it draw the page anew with the new margins.
             Me.PrintPreviewControl1.Document = Me.PrintDocument1
+            Me.PrintPreviewControl1.InvalidatePreview()
+            Me.PrintPreviewControl1.Invalidate()
         End If
     End Sub
 
@@ -309,12 +320,17 @@ Jump1:
         Me.PrintPreviewControl1.Update()
         If PreviewWasVisible Then
             Me.PrintPreviewControl1.Document = Me.PrintDocument1
+            Me.PrintPreviewControl1.InvalidatePreview()
+            Me.PrintPreviewControl1.Invalidate()
         End If
     End Sub
 
     Private Sub MenuItem3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         On Error GoTo JumpPreview
         PrintPreviewControl1.Document = PrintDocument1
+        ' Mono's preview keeps the page it drew for the last job until it is invalidated.
+        PrintPreviewControl1.InvalidatePreview()
+        PrintPreviewControl1.Invalidate()
         Me.PrintPreviewControl1.Visible = True
         Me.Label2.Text = "Selected Job Preview"
         Me.Button5.Visible = True
@@ -345,6 +361,8 @@ JumpPreview:
         Me.PrintPreviewControl1.Update()
         If PreviewWasVisible Then
             Me.PrintPreviewControl1.Document = Me.PrintDocument1
+            Me.PrintPreviewControl1.InvalidatePreview()
+            Me.PrintPreviewControl1.Invalidate()
         End If
     End Sub
 
@@ -411,6 +429,8 @@ JumpErr:
         PrintDialog1.Document = PrintDocument1
         PrintAnswer = PrintDialog1.ShowDialog()
         If PrintAnswer = DialogResult.OK Then
+            ' As in Button6_Click: not the controller a preview left on the document.
+            PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
             PrintDocument1.Print()
         End If
 Next01:

@@ -135,18 +135,40 @@ Public Class JobTests
     <Fact> Public Sub PreviewThenPrintAndPrintDialogReachThePrinter()
         SavedJobs(1)
         Dim M As frmManag = Manage()
+        Dim Pages As Integer = 0
+        AddHandler M.PrintDocument1.PrintPage, Sub() Pages += 1
         M.MenuItem3.PerformClick()
         Assert.True(M.PrintPreviewControl1.Visible And M.Button5.Visible)
         Assert.Equal("Selected Job Preview", M.Label2.Text)
+        Assert.True(PumpUntil(Function() Pages = 1))
         M.Button5.PerformClick()
         Assert.False(M.PrintPreviewControl1.Visible)
         Dim Printed As Func(Of Integer) = Function() If(Directory.Exists(PdfDir), Directory.GetFiles(PdfDir, "*.pdf").Length, 0)
         Dim Before As Integer = Printed()
         M.Button6.PerformClick()
         Assert.True(PumpUntil(Function() Printed() = Before + 1, 30000))
+        M.MenuItem3.PerformClick()
+        Assert.True(PumpUntil(Function() Pages = 3))
         Answer(Reply("OK"))
         M.MenuItem7.PerformClick()
         Assert.True(PumpUntil(Function() Printed() = Before + 2, 30000))
+    End Sub
+
+    <Fact> Public Sub ThePreviewDrawsAnotherJobAndANewMarginAnewAboveAWholeButtonRow()
+        SavedJobs(2)
+        Dim M As frmManag = Manage()
+        Assert.InRange(M.Button2.Bottom, M.Button2.Height, M.ClientSize.Height)
+        Dim Drawn As New List(Of String)
+        AddHandler M.PrintDocument1.PrintPage, Sub() Drawn.Add(M.TextBox2.Lines(0))
+        M.MenuItem3.PerformClick()
+        Assert.True(PumpUntil(Function() Drawn.Count = 1))
+        M.CheckedListBox1.SelectedIndex = 1
+        M.MenuItem3.PerformClick()
+        Assert.True(PumpUntil(Function() Drawn.Count = 2))
+        Answer(Reply("OK", "300"))
+        M.MenuItem4.PerformClick()
+        Assert.True(PumpUntil(Function() Drawn.Count = 3))
+        Assert.Equal({"Status of: Job 1", "Status of: Job 2", "Status of: Job 2"}, Drawn)
     End Sub
 
     ''' <summary>Where the CUPS PDF queue puts printed jobs; the test command names it.</summary>
