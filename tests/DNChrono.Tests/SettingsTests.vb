@@ -32,6 +32,7 @@ Public Class SettingsTests
         Settings(F, Sub(S) S.CheckBox2.Checked = True)
         Assert.True(PumpUntil(Function() F.Panel5.Visible))
         Assert.Equal(Height - 28, F.Panel2.Height)
+        Assert.InRange(F.Panel5.Top, F.Panel2.Bottom, F.ClientSize.Height - F.Panel5.Height)
         Assert.Equal("http://www.tk.example", F.LbDotMatrix5.Text.Trim())
         Settings(F, Sub(S) S.CheckBox2.Checked = False)
         Assert.True(PumpUntil(Function() Not F.Panel5.Visible))
