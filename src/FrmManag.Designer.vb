@@ -324,7 +324,7 @@ Partial Class frmManag
         'SaveFileDialog1
         '
         Me.SaveFileDialog1.DefaultExt = "txt"
-        Me.SaveFileDialog1.Filter = "(*.txt)|*.txt|All files (*.*)|*.*"""
+        Me.SaveFileDialog1.Filter = "(*.txt)|*.txt|All files (*.*)|*.*"
         Me.SaveFileDialog1.OverwritePrompt = False
         Me.SaveFileDialog1.Title = "QUANEDEX Chrono - Save Job"
         '

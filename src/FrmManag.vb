@@ -74,6 +74,8 @@ Public Class frmManag
     End Sub
 
     Private Sub CheckedListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox1.SelectedIndexChanged
+        ' Clearing the list can raise this event with no item selected: there is nothing to show.
+        If CheckedListBox1.SelectedItem Is Nothing Then Exit Sub
         ' The selected text is also the registry section holding that job's times.
         Dim JobMix As String = CheckedListBox1.SelectedItem.ToString
         Dim TotInter As Integer
@@ -241,10 +243,15 @@ Jump1:
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         On Error Resume Next
+        Dim PrintFont As New Font("Arial", 11, FontStyle.Regular)
+        Dim PrintFormat As New StringFormat()
         e.Graphics.DrawString(Me.TextBox2.Text, _
-                New Font("Arial", 11, FontStyle.Regular), _
+                PrintFont, _
                 Brushes.Black, DefL, _
-                DefT, New StringFormat())
+                DefT, PrintFormat)
+        ' Both hold GDI handles: released after each page, previews included.
+        PrintFont.Dispose()
+        PrintFormat.Dispose()
     End Sub
 
     ''' <summary>

@@ -34,14 +34,16 @@ Public Class VTimer
             ElseIf timeGetTime() > 1000 Then
                 ChckMidnight = False
             End If
-            i_InterApiTimer = timeGetTime() - i_StartTime
+            ' The counter wraps and, read as an Integer, turns negative after about 24.8 days: the
+            ' difference is taken as a Long and kept to its low 32 bits, as the unsigned counter has it.
+            i_InterApiTimer = CInt((CLng(timeGetTime()) - i_StartTime) And &HFFFFFFFFL)
 
             Return i_InterApiTimer
         End Get
     End Property
     Public Sub StopTime()
         'Stops the chrono; it gets the chrono endtime and sets result into TimeCount
-        i_ApiTimer = timeGetTime() - i_StartTime
+        i_ApiTimer = CInt((CLng(timeGetTime()) - i_StartTime) And &HFFFFFFFFL)
         ' Also stamps the module-level ChJobEnd with wall-clock time.
         ChJobEnd = Now
     End Sub

@@ -139,13 +139,20 @@ L1:
             TempJobName = InputBox("Enter a name for this job...", "QUANEDEX Chrono - Add Job", TempJobName)
             ' An empty name, including Cancel, abandons the save before anything is written.
             If TempJobName = "" Then Exit Sub
+            ' A job's times go to the registry section named after it, and the Options section holds
+            ' the settings and the job list: deleting a job of that name would delete them all.
+            If StrComp(TempJobName, "Options", CompareMethod.Text) = 0 Then
+                MessageBox.Show("This name is reserved." & Chr(13) & Chr(10) & "Enter another name...", "QUANEDEX Chrono - Add Job", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                GoTo L1
+            End If
             'Job name count
             TempJobCount = GetSetting("DNchrono", "Options", "TotJob", 0)
             'Exists?
             If TempJobCount > 0 Then
                 For N = 1 To TempJobCount
                     Temp = GetSetting("DNchrono", "Options", "Job-" & Trim(Str(N)), "")
-                    If Temp = TempJobName Then
+                    ' Registry sections ignore case, so names that differ only in case share one.
+                    If StrComp(Temp, TempJobName, CompareMethod.Text) = 0 Then
                         MessageBox.Show("This name already exists as job name." & Chr(13) & Chr(10) & "Enter another name...", "QUANEDEX Chrono - Add Job", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         GoTo L1
                     End If
@@ -162,7 +169,7 @@ L1:
                 ' This scan runs one index past TotJob. That key is not set and reads as "".
                 For N = 1 To (TempJobCount + 1)
                     Temp = GetSetting("DNchrono", "Options", "Job-" & Trim(Str(N)), "")
-                    If Temp = TempJobName Then
+                    If StrComp(Temp, TempJobName, CompareMethod.Text) = 0 Then
                         GoTo L1
                     End If
                 Next N

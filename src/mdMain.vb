@@ -46,11 +46,11 @@ Module mdMain
                 StrTxtVer = Mid(LocalTrimmedVersion, 1, CInt(versionPos(LoopVer + 1) - 1)) & "."
             End If
             If LoopVer > 1 And LoopVer < locVersID Then
-                StrTxtVer = StrTxtVer & Mid(LocalTrimmedVersion, CInt(versionPos(LoopVer) + 1), 1) & "."
+                StrTxtVer = StrTxtVer & Mid(LocalTrimmedVersion, CInt(versionPos(LoopVer) + 1), CInt(versionPos(LoopVer + 1) - versionPos(LoopVer) - 1)) & "."
             End If
             If LoopVer > 1 And LoopVer = locVersID Then
 
-                StrTxtVer = StrTxtVer & Mid(LocalTrimmedVersion, CInt(versionPos(LoopVer) + 1), 1)
+                StrTxtVer = StrTxtVer & Mid(LocalTrimmedVersion, CInt(versionPos(LoopVer) + 1))
             End If
         Next
 
@@ -276,29 +276,28 @@ Module mdMain
             ValVA = ""
             ValVAll = ""
 
-            ' Builds the digits of the running version, in order.
-            For i = 1 To Len(AppProdVers)
-                If Mid(AppProdVers, i, 1) <> "." Then
-                    ValVA = ValVA & Mid(AppProdVers, i, 1)
-                End If
-            Next i
-
-            For i = 1 To Len(SourceVersion)              'Trier la chaine de caratcte du document source
-                If Mid(SourceVersion, i, 1) <> "." Then     'et supprimer les points
-                    ValVAll = ValVAll & Mid(SourceVersion, i, 1)
-                End If
-            Next i
+            ' Splits both versions at their dots; a part that one of them lacks counts as 0.
+            Dim PartsVA() As String = Split(AppProdVers, ".")
+            Dim PartsVAll() As String = Split(SourceVersion, ".")
+            Dim LastPart As Integer = Math.Max(UBound(PartsVA), UBound(PartsVAll))
+            ReDim Preserve PartsVA(LastPart)
+            ReDim Preserve PartsVAll(LastPart)
 
 
             '==============================================================
             ' Comparaison des chaines nettoyées et retour
             '==============================================================
 
-            If Val(Trim(ValVA)) < Val(Trim(ValVAll)) Then
-                ChckUpdt = "new"
-            ElseIf Val(Trim(ValVA)) >= Val(Trim(ValVAll)) Then
-                ChckUpdt = "uptodate"
-            End If
+            ' Part by part from the first: the first part that differs decides.
+            ChckUpdt = "uptodate"
+            For i = 0 To LastPart
+                ValVA = Trim(PartsVA(i))
+                ValVAll = Trim(PartsVAll(i))
+                If Val(ValVA) <> Val(ValVAll) Then
+                    If Val(ValVA) < Val(ValVAll) Then ChckUpdt = "new"
+                    Exit For
+                End If
+            Next i
 
             ChckUpdateResult = ChckUpdt
 

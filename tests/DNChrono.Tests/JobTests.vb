@@ -29,7 +29,7 @@ Public Class JobTests
         Return GetSetting("DNchrono", "Options", "Job-" & N, "")
     End Function
 
-    <Fact> Public Sub SaveJobAsRefusesANameThatExistsAndAnEmptyOne()
+    <Fact> Public Sub SaveJobAsRefusesANameThatExistsInAnyCaseOptionsAndAnEmptyOne()
         Dim F As frmChrono = NewChrono()
         F.Button1.PerformClick()
         Pump(50)
@@ -40,13 +40,14 @@ Public Class JobTests
         Assert.Equal(F.LbDotMatrix1.Text, GetSetting("DNchrono", "Lap one", "TotTime"))
         Assert.Equal("0", GetSetting("DNchrono", "Lap one", "InterTot"))
         Dim Prompted As String = Nothing
-        Answer(Reply("OK", "Lap one"), Reply("OK"), Sub(D)
+        Answer(Reply("OK", "LAP ONE"), Reply("OK"), Sub(D)
                                                        Prompted = Find(Of TextBox)(D).First().Text
-                                                       Reply("OK", "Lap two")(D)
-                                                   End Sub)
+                                                       Reply("OK", "options")(D)
+                                                   End Sub, Reply("OK"), Reply("OK", "Lap two"))
         F.MenuItem5.PerformClick()
-        Assert.Equal("Lap one", Prompted)
+        Assert.Equal("LAP ONE", Prompted)
         Assert.Equal("Lap two", Job(2))
+        Assert.Equal("", GetSetting("DNchrono", "Options", "TotTime", ""))
         Answer(Reply("OK", ""))
         F.MenuItem5.PerformClick()
         Assert.Equal("2", GetSetting("DNchrono", "Options", "TotJob"))

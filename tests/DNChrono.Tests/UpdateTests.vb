@@ -31,13 +31,16 @@ Public Class UpdateTests
         End Try
     End Sub
 
-    <Fact> Public Sub ChckUpdtComparesTheDigitsOfTheVersions()
+    <Fact> Public Sub ChckUpdtComparesTheVersionsPartByPart()
         Assert.Equal("na", mdMain.ChckUpdt(True, ""))
         Assert.Equal("new", mdMain.ChckUpdt(True, "1.0.1"))
         Assert.Equal("new", mdMain.ChckUpdt(True, "1.0.10"))
         Assert.Equal("uptodate", mdMain.ChckUpdt(True, "1.0.0"))
         Assert.Equal("uptodate", mdMain.ChckUpdt(True, "0.9.9"))
         Assert.Equal("uptodate", mdMain.ChckUpdt(True, "0.10.0"))
+        Assert.Equal("new", mdMain.ChckUpdt(True, "1.1"))
+        Assert.Equal("uptodate", mdMain.ChckUpdt(True, "0.99.0"))
+        Assert.Equal("uptodate", mdMain.ChckUpdt(True, "1.0.0.0" & vbCrLf))
         Assert.Equal("uptodate", mdMain.ChckUpdateResult)
     End Sub
 End Class
