@@ -9,7 +9,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Label1.Text = mdMain.ChName & " " & mdMain.ChEdition & " - v" & mdMain.ChVersion & Chr(13) & Chr(10) & "Full version: " & Application.ProductVersion & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Author: QUANEDEX Soft ® - Belgium 2004" & Chr(13) & Chr(10) & "Homepage: http://www.tk.example/" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "This program is freeware"
+        Label1.Text = mdMain.ChName & " " & mdMain.ChEdition & " - v" & mdMain.ChVersion & vbCrLf & "Full version: " & Application.ProductVersion & vbCrLf & vbCrLf & "Author: QUANEDEX Soft ® - Belgium 2004" & vbCrLf & "Homepage: http://www.tk.example/" & vbCrLf & vbCrLf & "This program is freeware"
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -142,7 +142,7 @@ L1:
             ' A job's times go to the registry section named after it, and the Options section holds
             ' the settings and the job list: deleting a job of that name would delete them all.
             If StrComp(TempJobName, "Options", CompareMethod.Text) = 0 Then
-                MessageBox.Show("This name is reserved." & Chr(13) & Chr(10) & "Enter another name...", "QUANEDEX Chrono - Add Job", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show("This name is reserved." & vbCrLf & "Enter another name...", "QUANEDEX Chrono - Add Job", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 GoTo L1
             End If
             'Job name count
@@ -153,7 +153,7 @@ L1:
                     Temp = GetSetting("DNchrono", "Options", "Job-" & Trim(Str(N)), "")
                     ' Registry sections ignore case, so names that differ only in case share one.
                     If StrComp(Temp, TempJobName, CompareMethod.Text) = 0 Then
-                        MessageBox.Show("This name already exists as job name." & Chr(13) & Chr(10) & "Enter another name...", "QUANEDEX Chrono - Add Job", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        MessageBox.Show("This name already exists as job name." & vbCrLf & "Enter another name...", "QUANEDEX Chrono - Add Job", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         GoTo L1
                     End If
                 Next N
@@ -228,7 +228,7 @@ L1:
         LbDotMatrix3.OffColorShadow = Panel1.BackColor
         'form title
         Me.Text = mdMain.ChName & " - v" & mdMain.ChVersion
-        Label1.Text = "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & Chr(13) & Chr(10) & "1/1000 second precision" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Author: QUANEDEX Soft ® - Belgium 2004" & Chr(13) & Chr(10) & "Homepage: http://www.tk.example/" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "This program is freeware" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Full version: " & Application.ProductVersion
+        Label1.Text = "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & vbCrLf & "1/1000 second precision" & vbCrLf & vbCrLf & "Author: QUANEDEX Soft ® - Belgium 2004" & vbCrLf & "Homepage: http://www.tk.example/" & vbCrLf & vbCrLf & "This program is freeware" & vbCrLf & vbCrLf & vbCrLf & "Full version: " & Application.ProductVersion
         'Freq
         Timer1.Interval = 1
         'reset eco ini
@@ -260,7 +260,7 @@ L1:
         'First Run Message
         If ChFirstRun = True Then
             ChFirstRun = False
-            MessageBox.Show("Thank you for using QUANEDEX Chrono." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "We decided to create this application to help people needing a cheap and pro chronometer." & Chr(13) & Chr(10) & "We hope that goal has been reached, this chrono has a real 1/1000 second precision and we couldn't do cheaper than freeware." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "If you have questions, comments, bugs reports..., do not hesitate to contact us." & Chr(13) & Chr(10) & "All necessary links are included in the application." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Note that this message and http://www.tk.example/ are automatically launched at first run only." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Enjoy...", "QUANEDEX Chrono Pro - Welcome Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Thank you for using QUANEDEX Chrono." & vbCrLf & vbCrLf & "We decided to create this application to help people needing a cheap and pro chronometer." & vbCrLf & "We hope that goal has been reached, this chrono has a real 1/1000 second precision and we couldn't do cheaper than freeware." & vbCrLf & vbCrLf & "If you have questions, comments, bugs reports..., do not hesitate to contact us." & vbCrLf & "All necessary links are included in the application." & vbCrLf & vbCrLf & "Note that this message and http://www.tk.example/ are automatically launched at first run only." & vbCrLf & vbCrLf & "Enjoy...", "QUANEDEX Chrono Pro - Welcome Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         'STARTING FINISHED
         ChMainStarting = False
@@ -562,25 +562,25 @@ L1:
             LbDotMatrix2.Text = " "
             'out auto save
             If mdMain.ChAutoSaveJob = True And CalcInteruptions = 0 Then
-                ' Chr(Val("&H22")) is the double quote character. With no list, two line breaks
-                ' are used. The interruption list already ends with one, so one is enough.
-                TempSting = Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Job auto-saved as " & Chr(Val("&H22")) & TempAutoSaveName & Chr(Val("&H22"))
+                ' With no list, two line breaks are used. The interruption list already ends with one,
+                ' so one is enough.
+                TempSting = vbCrLf & vbCrLf & "Job auto-saved as " & ControlChars.Quote & TempAutoSaveName & ControlChars.Quote
             ElseIf mdMain.ChAutoSaveJob = True And CalcInteruptions > 0 Then
-                TempSting = Chr(13) & Chr(10) & "Job auto-saved as " & Chr(Val("&H22")) & TempAutoSaveName & Chr(Val("&H22"))
+                TempSting = vbCrLf & "Job auto-saved as " & ControlChars.Quote & TempAutoSaveName & ControlChars.Quote
             End If
             'Explorer multi step
             If CalcInteruptions > 0 Then
                 For N = 0 To CalcInteruptions
-                    TempSting2 = TempSting2 & "- " & InterTimes(N) & Chr(13) & Chr(10)
+                    TempSting2 = TempSting2 & "- " & InterTimes(N) & vbCrLf
                 Next N
             End If
             'Explorer multi step
-            If CalcInteruptions = 0 Then Label1.Text = "Current Job Status" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "- Job Start:" & Chr(13) & Chr(10) & mdMain.ChJobStart & Chr(13) & Chr(10) & "- Job End:" & Chr(13) & Chr(10) & mdMain.ChJobEnd & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "One shot job - No interruptions" & TempSting
-            If CalcInteruptions = 2 Then Label1.Text = "Current Job Status" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "- Job Start:" & Chr(13) & Chr(10) & mdMain.ChJobStart & Chr(13) & Chr(10) & "- Job End:" & Chr(13) & Chr(10) & mdMain.ChJobEnd & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "There was 1 interruption during job" & Chr(13) & Chr(10) & "Job Details:" & Chr(13) & Chr(10) & TempSting2 & TempSting
+            If CalcInteruptions = 0 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "One shot job - No interruptions" & TempSting
+            If CalcInteruptions = 2 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "There was 1 interruption during job" & vbCrLf & "Job Details:" & vbCrLf & TempSting2 & TempSting
             ' Since Stop adds the End entry, the number of interruptions shown is CalcInteruptions
             ' - 1. At status 1 CalcInteruptions is either 0 or at least 2, so a value of 1 would
             ' leave Label1 unchanged.
-            If CalcInteruptions > 2 Then Label1.Text = "Current Job Status" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "- Job Start:" & Chr(13) & Chr(10) & mdMain.ChJobStart & Chr(13) & Chr(10) & "- Job End:" & Chr(13) & Chr(10) & mdMain.ChJobEnd & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "There were " & CalcInteruptions - 1 & " interruptions during job" & Chr(13) & Chr(10) & "Job Details:" & Chr(13) & Chr(10) & TempSting2 & TempSting
+            If CalcInteruptions > 2 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "There were " & CalcInteruptions - 1 & " interruptions during job" & vbCrLf & "Job Details:" & vbCrLf & TempSting2 & TempSting
             MenuItem5.Enabled = True
             'start
         ElseIf mdMain.ChStatus = 2 Then
@@ -634,7 +634,7 @@ L1:
             LbDotMatrix2.Text = "Rec"
             LbDotMatrix2.Visible = True
             'explorer
-            Label1.Text = "Current Job Status" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "- Job Start:" & Chr(13) & Chr(10) & mdMain.ChJobStart
+            Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart
         End If
         Application.DoEvents()
         'left center
@@ -862,21 +862,21 @@ L0:
                 Panel4.Visible = True
                 ' Label2 changes only for these two edition strings.
                 If mdMain.ChEdition = "Light Edition" Then
-                    Label2.Text = Chr(13) & Chr(10) & Chr(13) & Chr(10) _
+                    Label2.Text = vbCrLf & vbCrLf _
                                   & "This option is only available in" _
-                                  & Chr(13) & Chr(10) & "QUANEDEX Chrono ® Full Edition" & Chr(13) & Chr(10) & Chr(13) & Chr(10) _
-                                  & "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & Chr(13) & Chr(10) & "1/1000 second precision" _
-                                    & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Author: QUANEDEX Soft ® - Belgium 2004" & Chr(13) & Chr(10) _
+                                  & vbCrLf & "QUANEDEX Chrono ® Full Edition" & vbCrLf & vbCrLf _
+                                  & "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & vbCrLf & "1/1000 second precision" _
+                                    & vbCrLf & vbCrLf & "Author: QUANEDEX Soft ® - Belgium 2004" & vbCrLf _
                                     & "Homepage: http://www.tk.example/" _
-                                    & Chr(13) & Chr(10) & "This program is freeware" & Chr(13) & Chr(10) & "Full version: " _
+                                    & vbCrLf & "This program is freeware" & vbCrLf & "Full version: " _
                                     & Application.ProductVersion
                 End If
 
                 If mdMain.ChEdition = "Full Edition" Then
-                    Label2.Text = "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & Chr(13) & Chr(10) & "1/1000 second precision" _
-                                    & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Author: QUANEDEX Soft ® - Belgium 2004" & Chr(13) & Chr(10) _
-                                    & "Homepage: http://www.tk.example/" & Chr(13) & Chr(10) & "This program is freeware" _
-                                    & Chr(13) & Chr(10) & "Full version: " & Application.ProductVersion
+                    Label2.Text = "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & vbCrLf & "1/1000 second precision" _
+                                    & vbCrLf & vbCrLf & "Author: QUANEDEX Soft ® - Belgium 2004" & vbCrLf _
+                                    & "Homepage: http://www.tk.example/" & vbCrLf & "This program is freeware" _
+                                    & vbCrLf & "Full version: " & Application.ProductVersion
                 End If
             Case 3 'help
                 Dim F3 As New frmHelp
@@ -1061,46 +1061,46 @@ L0:
             mdMain.ChckUpdt(True, ChckUpdtResult)
             'show result
             If mdMain.ChckUpdateResult = "new" Then
-                Label2.Text = Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-                                  "A newer version is available." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-                                  "Select the [SydeRel Homepage] option" & Chr(13) & Chr(10) & _
+                Label2.Text = vbCrLf & vbCrLf & _
+                                  "A newer version is available." & vbCrLf & vbCrLf & _
+                                  "Select the [SydeRel Homepage] option" & vbCrLf & _
                                   "from the [About...] menu to download the latest version." & _
-                                  Chr(13) & Chr(10) & Chr(13) & Chr(10) & "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & _
-                                  Chr(13) & Chr(10) & "Author: QUANEDEX Soft ® - Belgium 2004" & _
-                                  Chr(13) & Chr(10) & "Homepage: http://www.tk.example/" & _
-                                  Chr(13) & Chr(10) & "Full version: " & Application.ProductVersion
+                                  vbCrLf & vbCrLf & "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & _
+                                  vbCrLf & "Author: QUANEDEX Soft ® - Belgium 2004" & _
+                                  vbCrLf & "Homepage: http://www.tk.example/" & _
+                                  vbCrLf & "Full version: " & Application.ProductVersion
             End If
             If mdMain.ChckUpdateResult = "uptodate" Then
-                Label2.Text = Chr(13) & Chr(10) & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-                              "There's no update available at this time." & Chr(13) & Chr(10) & _
+                Label2.Text = vbCrLf & vbCrLf & vbCrLf & _
+                              "There's no update available at this time." & vbCrLf & _
                               "You're using the latest version of QUANEDEX Chrono ®" & _
-                              Chr(13) & Chr(10) & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-                              "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & Chr(13) & Chr(10) & _
-                              "Author: QUANEDEX Soft ® - Belgium 2004" & Chr(13) & Chr(10) & _
-                              "Homepage: http://www.tk.example/" & Chr(13) & Chr(10) & _
+                              vbCrLf & vbCrLf & vbCrLf & _
+                              "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & vbCrLf & _
+                              "Author: QUANEDEX Soft ® - Belgium 2004" & vbCrLf & _
+                              "Homepage: http://www.tk.example/" & vbCrLf & _
                               "Full version: " & Application.ProductVersion
             End If
             If mdMain.ChckUpdateResult = "na" Then
-                Label2.Text = Chr(13) & Chr(10) & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-                                  "QUANEDEX Chrono ® couldn't reach the server." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+                Label2.Text = vbCrLf & vbCrLf & vbCrLf & _
+                                  "QUANEDEX Chrono ® couldn't reach the server." & vbCrLf & vbCrLf & _
                                   "Check your Internet connection, your security settings or try again later..." & _
-                                  Chr(13) & Chr(10) & Chr(13) & Chr(10) & "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & _
-                                  Chr(13) & Chr(10) & "Author: QUANEDEX Soft ® - Belgium 2004" & _
-                                  Chr(13) & Chr(10) & "Homepage: http://www.tk.example/" & _
-                                  Chr(13) & Chr(10) & "Full version: " & Application.ProductVersion
+                                  vbCrLf & vbCrLf & "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & _
+                                  vbCrLf & "Author: QUANEDEX Soft ® - Belgium 2004" & _
+                                  vbCrLf & "Homepage: http://www.tk.example/" & _
+                                  vbCrLf & "Full version: " & Application.ProductVersion
             End If
             ' Panel4 is shown for any result. A result other than the three above leaves Label2 as
             ' it was.
             Panel4.Visible = True
         Catch
             ' Any exception, from the download or from ChckUpdt, shows the same text as "na".
-            Label2.Text = Chr(13) & Chr(10) & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-                                  "QUANEDEX Chrono ® couldn't reach the server." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+            Label2.Text = vbCrLf & vbCrLf & vbCrLf & _
+                                  "QUANEDEX Chrono ® couldn't reach the server." & vbCrLf & vbCrLf & _
                                   "Check your Internet connection, your security settings or try again later..." & _
-                                  Chr(13) & Chr(10) & Chr(13) & Chr(10) & "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & _
-                                  Chr(13) & Chr(10) & "Author: QUANEDEX Soft ® - Belgium 2004" & _
-                                  Chr(13) & Chr(10) & "Homepage: http://www.tk.example/" & _
-                                  Chr(13) & Chr(10) & "Full version: " & Application.ProductVersion
+                                  vbCrLf & vbCrLf & "QUANEDEX Chrono ® " & mdMain.ChEdition & " - Pro Chronometer" & _
+                                  vbCrLf & "Author: QUANEDEX Soft ® - Belgium 2004" & _
+                                  vbCrLf & "Homepage: http://www.tk.example/" & _
+                                  vbCrLf & "Full version: " & Application.ProductVersion
             Panel4.Visible = True
         End Try
 
