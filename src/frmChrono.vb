@@ -941,8 +941,8 @@ L0:
         End If
         ' Saved only in Normal state, so maximized or minimized bounds never replace the normal
         ' position. Mouse moves call this, so each move writes the registry when enabled.
-        If Me.WindowState = 0 Then SaveSetting("DNchrono", "Options", "Ch1Left", Me.Left)
-        If Me.WindowState = 0 Then SaveSetting("DNchrono", "Options", "Ch1Top", Me.Top)
+        If Me.WindowState = FormWindowState.Normal Then SaveSetting("DNchrono", "Options", "Ch1Left", Me.Left)
+        If Me.WindowState = FormWindowState.Normal Then SaveSetting("DNchrono", "Options", "Ch1Top", Me.Top)
     End Sub
 
     Private Sub ToolBar1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolBar1.MouseMove
@@ -965,8 +965,8 @@ L0:
         ' back. Width and height are stored only in Normal state, window state always.
         Ch1W = Me.Width
         Ch1H = Me.Height
-        If Me.WindowState = 0 Then SaveSetting("DNchrono", "Options", "Ch1W", Ch1W)
-        If Me.WindowState = 0 Then SaveSetting("DNchrono", "Options", "Ch1H", Ch1H)
+        If Me.WindowState = FormWindowState.Normal Then SaveSetting("DNchrono", "Options", "Ch1W", Ch1W)
+        If Me.WindowState = FormWindowState.Normal Then SaveSetting("DNchrono", "Options", "Ch1H", Ch1H)
         SaveSetting("DNchrono", "Options", "Ch1WindowState", Me.WindowState)
         Application.DoEvents()
     End Sub
@@ -1148,8 +1148,7 @@ L0:
         'switch
         Select Case Kpr
             'key F1
-            Case 112
-                ' 112 is the value of Keys.F1.
+            Case Keys.F1
                 Dim F2 As New frmHelp
                 F2.ShowDialog()
         End Select
