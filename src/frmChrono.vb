@@ -41,8 +41,8 @@ Partial Public Class frmChrono
     ''' </summary>
     Dim Ch1WindowState = GetSetting("DNchrono", "Options", "Ch1WindowState", 0)
 
-    'Temp counter value
-    Dim Temp As Integer = 0
+    'Timer3 tick counter
+    Dim Timer3Ticks As Integer = 0
 
     'Intermediate Save
     Dim InterTimes() As String
@@ -123,8 +123,6 @@ Partial Public Class frmChrono
         Dim AutoRegNb As Integer
         Dim TempAutoSaveNameBase As String
         Dim N As Integer
-        ' This local String Temp hides the class-level Integer Temp that Timer3_Tick uses as its
-        ' counter.
         Dim Temp As String
         'Declaration
         AutoRegNb = 0
@@ -543,11 +541,11 @@ L1:
     'affichage statut
     Public Sub AffStat()
         'Initialisation
-        Dim TempSting As String = ""
+        Dim AutoSaveText As String = ""
         Dim N As Integer
-        Dim TempSting2 As String
+        Dim JobDetails As String
         N = 0
-        TempSting2 = ""
+        JobDetails = ""
         Panel4.Visible = False
         Label1.TextAlign = ContentAlignment.TopLeft
         'arrêt
@@ -564,23 +562,23 @@ L1:
             If mdMain.ChAutoSaveJob = True And CalcInteruptions = 0 Then
                 ' With no list, two line breaks are used. The interruption list already ends with one,
                 ' so one is enough.
-                TempSting = vbCrLf & vbCrLf & "Job auto-saved as " & ControlChars.Quote & TempAutoSaveName & ControlChars.Quote
+                AutoSaveText = vbCrLf & vbCrLf & "Job auto-saved as " & ControlChars.Quote & TempAutoSaveName & ControlChars.Quote
             ElseIf mdMain.ChAutoSaveJob = True And CalcInteruptions > 0 Then
-                TempSting = vbCrLf & "Job auto-saved as " & ControlChars.Quote & TempAutoSaveName & ControlChars.Quote
+                AutoSaveText = vbCrLf & "Job auto-saved as " & ControlChars.Quote & TempAutoSaveName & ControlChars.Quote
             End If
             'Explorer multi step
             If CalcInteruptions > 0 Then
                 For N = 0 To CalcInteruptions
-                    TempSting2 = TempSting2 & "- " & InterTimes(N) & vbCrLf
+                    JobDetails = JobDetails & "- " & InterTimes(N) & vbCrLf
                 Next N
             End If
             'Explorer multi step
-            If CalcInteruptions = 0 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "One shot job - No interruptions" & TempSting
-            If CalcInteruptions = 2 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "There was 1 interruption during job" & vbCrLf & "Job Details:" & vbCrLf & TempSting2 & TempSting
+            If CalcInteruptions = 0 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "One shot job - No interruptions" & AutoSaveText
+            If CalcInteruptions = 2 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "There was 1 interruption during job" & vbCrLf & "Job Details:" & vbCrLf & JobDetails & AutoSaveText
             ' Since Stop adds the End entry, the number of interruptions shown is CalcInteruptions
             ' - 1. At status 1 CalcInteruptions is either 0 or at least 2, so a value of 1 would
             ' leave Label1 unchanged.
-            If CalcInteruptions > 2 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "There were " & CalcInteruptions - 1 & " interruptions during job" & vbCrLf & "Job Details:" & vbCrLf & TempSting2 & TempSting
+            If CalcInteruptions > 2 Then Label1.Text = "Current Job Status" & vbCrLf & vbCrLf & "- Job Start:" & vbCrLf & mdMain.ChJobStart & vbCrLf & "- Job End:" & vbCrLf & mdMain.ChJobEnd & vbCrLf & vbCrLf & "There were " & CalcInteruptions - 1 & " interruptions during job" & vbCrLf & "Job Details:" & vbCrLf & JobDetails & AutoSaveText
             MenuItem5.Enabled = True
             'start
         ElseIf mdMain.ChStatus = 2 Then
@@ -976,10 +974,10 @@ L0:
         'left center
         LbDotMatrix1.Left = Int(Panel1.Width - LbDotMatrix1.Width) / 2
         'disable manual flash
-        Temp = Temp + 1
-        ' Temp reaches 1 on the first tick and Timer3 then disables itself, so this body runs
+        Timer3Ticks = Timer3Ticks + 1
+        ' Timer3Ticks reaches 1 on the first tick and Timer3 then disables itself, so this body runs
         ' once. Button1 is disabled in the designer, so Start becomes available only here.
-        If Temp = 1 Then
+        If Timer3Ticks = 1 Then
             Timer3.Enabled = False
             LEDcolors(1, False)
             LEDcolors(1, True)
