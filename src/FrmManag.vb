@@ -24,7 +24,6 @@ Public Class frmManag
 
     End Sub
 
-    Private CalcInteruptions As Integer = 0
     Private PreviewWasVisible As Boolean = False
 
     Private DefL As Integer
@@ -79,20 +78,12 @@ Public Class frmManag
         ' The selected text is also the registry section holding that job's times.
         Dim JobMix As String = CheckedListBox1.SelectedItem.ToString
         Dim TotInter As Integer
-        Dim LinNumber As Object = 0
         Dim CountLoop As Integer = 0
         Dim AddItem As String
         Me.TextBox2.Clear()
         Me.PrintPreviewControl1.Visible = False
         Me.Label2.Text = "Selected Job Details"
         Me.Button5.Visible = False
-        ' LinNumber is counted here but not read again in this method.
-        For CountLoop = 0 To CheckedListBox1.Items.Count - 1
-            If CheckedListBox1.GetItemChecked(CountLoop) Then
-                LinNumber = LinNumber + 1
-            End If
-        Next CountLoop
-        CalcInteruptions = 0
         AddItem = "Status of: " & JobMix & vbCrLf & vbCrLf
         AddItem = AddItem & "Total Running Time: " & GetSetting("DNchrono", JobMix, "TotTime", "") & vbCrLf & vbCrLf
         AddItem = AddItem & "Job Start: " & GetSetting("DNchrono", JobMix, "start time", "") & vbCrLf
@@ -155,7 +146,7 @@ Public Class frmManag
             Me.Button5.Visible = False
             ' CheckIndex has not been assigned yet, so it is 0 here and PosMark is always 1; the
             ' compaction below then runs whenever more than one job was stored.
-            PosMark = Val(CheckIndex.ToString) + 1
+            PosMark = CheckIndex + 1
             ' Each job's details live in a registry section named by its list text, so that whole
             ' section is removed.
             For Each CheckItem In CheckedListBox1.CheckedItems
@@ -164,7 +155,7 @@ Public Class frmManag
             For Each CheckIndex In CheckedListBox1.CheckedIndices
                 ' List index i maps to key Job-(i+1), the numbering AffJobs uses to fill the list;
                 ' the two must stay in the same order.
-                DeleteSetting("DNchrono", "Options", "Job-" & Trim(Str(Val(CheckIndex.ToString) + 1)))
+                DeleteSetting("DNchrono", "Options", "Job-" & Trim(Str(CheckIndex + 1)))
             Next
             ' From here any error is skipped and the next statement runs, so a missing key does
             ' not stop the compaction or the count update.
@@ -374,7 +365,6 @@ JumpPreview:
     End Sub
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
-        Dim Directory As String
         Me.TextBox1.Focus()
         ' When appending, the overwrite prompt is turned off because the existing file is kept,
         ' not replaced.
@@ -387,7 +377,6 @@ JumpPreview:
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
             On Error GoTo JumpErr
-            Directory = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName) & System.IO.Path.DirectorySeparatorChar
             ExportInit()
             FullText = TextBox2.Text
             ExportWrite()
@@ -450,9 +439,7 @@ Next01:
 
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         Dim groupe As String = ""
-        Dim Directory As String
         Dim TotInter As Integer
-        Dim LinNumber As Object = 0
         Dim CountLoop As Integer = 0
         Dim CountInter As Integer = 0
         Me.TextBox1.Focus()
@@ -465,11 +452,9 @@ Next01:
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
             On Error GoTo JumpErr
-            Directory = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName) & System.IO.Path.DirectorySeparatorChar
             ExportInit()
             For CountLoop = 0 To Me.CheckedListBox1.Items.Count - 1
                 If CheckedListBox1.GetItemChecked(CountLoop) Then
-                    CalcInteruptions = 0
                     ' All checked jobs go into one string, each followed by a blank line, and are
                     ' written in a single call.
                     groupe = groupe & "Status of: " & Me.CheckedListBox1.Items(CountLoop).ToString & vbCrLf & vbCrLf

@@ -67,8 +67,6 @@ Partial Public Class frmChrono
 
     'Settings String Temp
     Dim TempLed As String = ""
-    Dim TempLedB As String
-    Dim TempLedC As String
 
     'First Run flag
     Dim ChFirstRun As Boolean = False
@@ -121,7 +119,6 @@ Partial Public Class frmChrono
         Dim TempJobName As String
         Dim TempJobCount As Integer
         Dim AutoRegNb As Integer
-        Dim TempAutoSaveNameBase As String
         Dim N As Integer
         Dim Temp As String
         'Declaration
@@ -1245,9 +1242,6 @@ L0:
             If ChSettDisplayID = ChMaxSettingsDisplay Then
                 ChSettDisplayID = 0
             End If
-            'reset temp values
-            TempLedC = ""
-            TempLedB = ""
             'switch display
             Select Case ChSettDisplayID
                 Case 0

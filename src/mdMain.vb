@@ -13,7 +13,7 @@ Module mdMain
 
 
         Dim chVer As String = "."
-        Dim versionPos() As Single
+        Dim versionPos() As Integer
         Dim LocVerPos As Integer
         Dim StrTxtVer As String = ""
         Dim LStrTxtVer As Integer = 1
@@ -43,14 +43,14 @@ Module mdMain
         For LoopVer = 1 To locVersID
             If LoopVer = 1 Then
                 ' Copies everything before the second dot, then adds the dot back.
-                StrTxtVer = Mid(LocalTrimmedVersion, 1, CInt(versionPos(LoopVer + 1) - 1)) & "."
+                StrTxtVer = Mid(LocalTrimmedVersion, 1, versionPos(LoopVer + 1) - 1) & "."
             End If
             If LoopVer > 1 And LoopVer < locVersID Then
-                StrTxtVer = StrTxtVer & Mid(LocalTrimmedVersion, CInt(versionPos(LoopVer) + 1), CInt(versionPos(LoopVer + 1) - versionPos(LoopVer) - 1)) & "."
+                StrTxtVer = StrTxtVer & Mid(LocalTrimmedVersion, versionPos(LoopVer) + 1, versionPos(LoopVer + 1) - versionPos(LoopVer) - 1) & "."
             End If
             If LoopVer > 1 And LoopVer = locVersID Then
 
-                StrTxtVer = StrTxtVer & Mid(LocalTrimmedVersion, CInt(versionPos(LoopVer) + 1))
+                StrTxtVer = StrTxtVer & Mid(LocalTrimmedVersion, versionPos(LoopVer) + 1)
             End If
         Next
 
